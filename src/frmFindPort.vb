@@ -16,17 +16,20 @@ Public Class frmFindPort
 
         Dim ManObj As ManagementBaseObject
 
+        If ManObjReturn IsNot Nothing Then ManObjReturn.Dispose()
+        If ManObjSearch IsNot Nothing Then ManObjSearch.Dispose()
+
         ' Fetches every Plug and Play device; filtering is done below.
         ManObjSearch = New ManagementObjectSearcher("Select * from Win32_PnPEntity")
         ManObjReturn = ManObjSearch.Get()
 
         For Each ManObj In ManObjReturn
-            ' Exact, case-sensitive match; a Description differing in any character is skipped.
-            If ManObj("Description").ToString = "USB RS485 Serial Converter" Then
+            ' Exact, case-sensitive match; a Description differing in any character, or null, is skipped.
+            If CStr(ManObj("Description")) = "USB RS485 Serial Converter" Then
                 lstDevices.Items.Add(ManObj("Caption"))
                 Me.DevicesFound = Me.DevicesFound + 1
             End If
-            If ManObj("Description").ToString = "MicroLink HART Protocol Modem" Then
+            If CStr(ManObj("Description")) = "MicroLink HART Protocol Modem" Then
                 lstDevices.Items.Add(ManObj("Caption"))
                 Me.DevicesFound = Me.DevicesFound + 1
             End If

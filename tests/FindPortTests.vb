@@ -31,7 +31,7 @@ Public Class FindPortTests
 
     <Fact>
     Public Sub ListsOnlyTheTwoDeviceKinds()
-        Plug("USB RS485 Serial Converter", "Keyboard", "MicroLink HART Protocol Modem", "usb rs485 serial converter")
+        Plug("", "USB RS485 Serial Converter", "Keyboard", "MicroLink HART Protocol Modem", "usb rs485 serial converter")
         Using finder As New HART_Setup.frmFindPort
             finder.Show()
             Assert.Equal({"USB RS485 Serial Converter (COM9)", "MicroLink HART Protocol Modem (COM9)"}, Listed(finder))

@@ -1,6 +1,8 @@
 ' Stand-in for Windows' WMI on a machine without it: "Select * from <Class>" reads the instances
-' of <Class> from <Class>.tsv in the folder that WMI_DATA names (first line the property names).
+' of <Class> from <Class>.tsv in the folder that WMI_DATA names (first line the property names);
+' an empty cell is a null property.
 Public Class ManagementObjectSearcher
+    Implements IDisposable
     Private ReadOnly queryString As String
 
     Public Sub New(ByVal queryString As String)
@@ -17,16 +19,23 @@ Public Class ManagementObjectSearcher
             Dim instance As New ManagementBaseObject
             Dim values = line.Split(ControlChars.Tab)
             For i = 0 To names.Length - 1
-                instance.properties(names(i)) = values(i)
+                instance.properties(names(i)) = If(values(i) = "", Nothing, values(i))
             Next
             result.Add(instance)
         Next
         Return result
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 End Class
 
 Public Class ManagementObjectCollection
     Inherits List(Of ManagementBaseObject)
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 End Class
 
 Public Class ManagementBaseObject
