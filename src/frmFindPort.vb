@@ -41,8 +41,6 @@ Public Class frmFindPort
             lstDevices.Items.Add("and then click Scan to search again.")
         End If
 
-        Exit Sub
-
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
